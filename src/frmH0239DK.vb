@@ -452,7 +452,7 @@ Public Class frmH0239DK
             Case 7                                   '        
                 Dim frmNew As FrmPassWard.frmPassW = Nothing
                 If 0 < gintIni伝票変更Pass Then
-                    frmNew = New FrmPassWard.frmPassW
+                    frmNew = New FrmPassWard.frmPassW(gintIni伝票変更Pass)
                     'サブフォームを表示する
                     frmNew.ShowDialog()
                 End If
@@ -471,7 +471,7 @@ Public Class frmH0239DK
             Case 8                                   '        
                 Dim frmNew As FrmPassWard.frmPassW = Nothing
                 If 0 < gintIni伝票削除Pass Then
-                    frmNew = New FrmPassWard.frmPassW
+                    frmNew = New FrmPassWard.frmPassW(gintIni伝票削除Pass)
                     'サブフォームを表示する
                     frmNew.ShowDialog()
                 End If
