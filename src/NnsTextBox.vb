@@ -56,9 +56,11 @@ Namespace NnsTextBox
 #Region "  変数宣言  "
 
         Private mblnMouseEnter As Boolean = False   ' マウスクリックで入った時 True
-        ' 入ってからチェックが済むまで True。Mono は Form.Close 時に全項目の Validating を
-        ' 発生させるため、入っていない（フォーカスも無い）項目はチェックしない（.NET と同じ）
+        ' 入ってからチェックが済むまで True。Mono は Form.Close 時や、フォーカス移動の間にある
+        ' 項目にも Validating を発生させるため、入っていない（フォーカスも無い）項目は検証しない
+        ' （.NET と同じ）
         Private mblnEntered As Boolean = False
+        Private mblnValidate As Boolean = False     ' 今回の Validating で検証した時 True
 
 #End Region
 
@@ -66,7 +68,9 @@ Namespace NnsTextBox
 
         ''' <summary>離脱チェック。誤りならメッセージを出してフォーカスを留める。</summary>
         Protected Overrides Sub OnValidating(ByVal e As CancelEventArgs)
-            If (mblnEntered OrElse Me.Focused) AndAlso NnsExitCheck AndAlso NnsExitCheckSh AndAlso NnsMode <> USE_MODE.ユーザー処理 Then
+            mblnValidate = mblnEntered OrElse Me.Focused
+            If Not mblnValidate Then Exit Sub
+            If NnsExitCheck AndAlso NnsExitCheckSh AndAlso NnsMode <> USE_MODE.ユーザー処理 Then
                 If fncCheckValue() Then
                     NnsErrValue = False
                 Else
@@ -80,6 +84,11 @@ Namespace NnsTextBox
             If Not e.Cancel Then mblnEntered = False
             ' フォームの Validating は NnsErrValue 確定後に発生させる
             MyBase.OnValidating(e)
+        End Sub
+
+        ''' <summary>Validated も入った項目だけ（Mono は間の項目も検証するため）</summary>
+        Protected Overrides Sub OnValidated(ByVal e As EventArgs)
+            If mblnValidate Then MyBase.OnValidated(e)
         End Sub
 
         Protected Overrides Sub OnEnter(ByVal e As EventArgs)

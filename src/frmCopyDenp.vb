@@ -512,7 +512,7 @@ Public Class frmCopyDenp
     Private Sub txtSDate_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) _
           Handles txtSDate.DoubleClick, lblSDate.Click
 
-        If subShowCalendar(sender, Me) Then
+        If subShowCalendar(txtSDate, Me) Then
             Me.txtDenp.Focus()
         End If
 
@@ -651,7 +651,7 @@ Public Class frmCopyDenp
     Private Sub txtToSDate_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) _
           Handles txtToSDate.DoubleClick, lblToSDate.Click
 
-        If subShowCalendar(sender, Me) Then
+        If subShowCalendar(txtToSDate, Me) Then
             Me.txtToDenp.Focus()
         End If
 

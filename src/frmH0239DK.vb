@@ -307,7 +307,7 @@ Public Class frmH0239DK
                 End If
                 mblnFkeyUse(12) = False
                 mblnFkeyUse(13) = True
-                mblnFkeyUse(17) = False
+                mblnFkeyUse(17) = True      '設定
                 mblnFkeyUse(5) = True     '     伝票コピー
 
                 ' ファンクション使用設定処理

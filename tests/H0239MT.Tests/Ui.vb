@@ -55,6 +55,30 @@ Public Module Ui
         Next
     End Sub
 
+    ''' <summary> ctl にキーを送る（KeyDown） </summary>
+    Public Sub Key(ByVal ctl As Control, ByVal keyData As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {New KeyEventArgs(keyData)})
+        Pump(2)
+    End Sub
+
+    ''' <summary> 明細の現在セルから順に入力して Enter（Nothing は入力せずに Enter） </summary>
+    Public Sub TypeCells(ByVal frm As frmH0239DK, ByVal ParamArray strTexts() As String)
+        For Each strText As String In strTexts
+            If strText IsNot Nothing Then frm.mrsMeisai.EditingControl.Text = strText
+            GrapeCity.Win.MultiRow.SelectionActions.MoveToNextCell.Execute(frm.mrsMeisai)
+            Pump(2)
+        Next
+    End Sub
+
+    ''' <summary> 明細のセルをクリック </summary>
+    Public Sub ClickCell(ByVal frm As frmH0239DK, ByVal intRow As Integer, ByVal strCell As String)
+        Dim dgv As DataGridView = DirectCast(frm.mrsMeisai.Controls(0), DataGridView)
+        Dim rct As Rectangle = dgv.GetCellDisplayRectangle(dgv.Columns(strCell).Index, intRow, False)
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dgv,
+            {New MouseEventArgs(MouseButtons.Left, 1, rct.X + rct.Width \ 2, rct.Y + rct.Height \ 2, 0)})
+        Pump(2)
+    End Sub
+
     ''' <summary> 主画面を開き、開始処理（DB・一覧・担当者）が終わるまで待つ </summary>
     Public Function StartForm() As frmH0239DK
         ' Mono makes the main screen the owner of the module's dialogs, so closing the screen of an
@@ -63,6 +87,7 @@ Public Module Ui
         If mobjDENP_Get.IsDisposed Then mobjDENP_Get = New frmDENP_Get
         If gobjPassWord.IsDisposed Then gobjPassWord = New FrmPassWard.frmPassW
         mAnswers.Clear()
+        mlstAnswered.Clear()
         Dim frm As New frmH0239DK
         frm.Show()
         For intI As Integer = 1 To 200
@@ -77,7 +102,7 @@ Public Module Ui
     ''' <summary> 開いたダイアログへの答え（順に使う） </summary>
     Private ReadOnly mAnswers As New Queue(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
     Private mtmrAnswer As Windows.Forms.Timer
-    Private mfrmAnswered As Form         '答えて閉じるのを待つフォーム
+    Private ReadOnly mlstAnswered As New List(Of Form)      '答えて閉じるのを待つフォーム
 
     ''' <summary> 次に開く T（strTypeName の時はその型名）のモーダルフォームを act で答える </summary>
     Public Sub Answer(Of T As Form)(ByVal act As Action(Of T), Optional ByVal strTypeName As String = Nothing)
@@ -92,13 +117,20 @@ Public Module Ui
     End Sub
 
     Private Sub subAnswer_Tick(ByVal sender As Object, ByVal e As EventArgs)
-        If mfrmAnswered IsNot Nothing AndAlso mfrmAnswered.Visible Then Exit Sub
-        mfrmAnswered = Nothing
         If mAnswers.Count = 0 Then Exit Sub
         For Each frm As Form In Application.OpenForms
-            If frm.Visible AndAlso frm.Modal AndAlso mAnswers.Peek.Key(frm) Then
-                mfrmAnswered = frm
-                mAnswers.Dequeue().Value.Invoke(frm)
+            If frm.Visible AndAlso frm.Modal AndAlso Not mlstAnswered.Contains(frm) AndAlso mAnswers.Peek.Key(frm) Then
+                mlstAnswered.Add(frm)
+                Dim hndHide As EventHandler = Nothing
+                hndHide = Sub()
+                              If frm.Visible Then Exit Sub
+                              mlstAnswered.Remove(frm)
+                              RemoveHandler frm.VisibleChanged, hndHide
+                          End Sub
+                AddHandler frm.VisibleChanged, hndHide
+                ' 後で実行：答えの中で開くダイアログにも、このタイマーが答えられるように
+                Dim act As Action(Of Form) = mAnswers.Dequeue().Value
+                frm.BeginInvoke(Sub() act(frm))
                 Exit For
             End If
         Next
