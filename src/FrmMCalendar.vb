@@ -14,18 +14,12 @@ Namespace FrmMCalendar
         Private ReadOnly btnCancel As New Button
 
         Public Sub New()
-            Me.StartPosition = FormStartPosition.Manual
-            Me.FormBorderStyle = FormBorderStyle.FixedToolWindow
-            Me.ShowInTaskbar = False
             mclMCalender1.MaxSelectionCount = 1
             mclMCalender1.Dock = DockStyle.Top
-            btnOK.Text = "OK"
-            btnCancel.Text = "ｷｬﾝｾﾙ"
-            btnCancel.DialogResult = DialogResult.Cancel
-            Me.CancelButton = btnCancel
+            frmMs_Get.subInitDialog(Me, "", New Size(mclMCalender1.Width + 10, mclMCalender1.Height + 40), btnOK, btnCancel, DialogResult.Cancel, mclMCalender1)
+            Me.StartPosition = FormStartPosition.Manual
+            Me.FormBorderStyle = FormBorderStyle.FixedToolWindow
             Me.AcceptButton = btnOK
-            Me.Controls.AddRange(New Control() {mclMCalender1, frmMs_Get.fncButtonPanel(btnOK, btnCancel)})
-            Me.ClientSize = New Size(mclMCalender1.Width + 10, mclMCalender1.Height + 40)
         End Sub
 
         ''' <summary> 週の開始曜日（1:日曜 ～ 7:土曜、0:既定） </summary>

@@ -17,22 +17,11 @@ Namespace FrmPassWard
         Private ReadOnly btnCancel As New Button
 
         Public Sub New()
-            Me.Text = "パスワード"
-            Me.StartPosition = FormStartPosition.CenterParent
-            Me.FormBorderStyle = FormBorderStyle.FixedDialog
-            Me.MaximizeBox = False
-            Me.MinimizeBox = False
-            Me.ShowInTaskbar = False
-            Me.ClientSize = New Size(240, 70)
             txtPass.Dock = DockStyle.Top
             txtPass.PasswordChar = "*"c
             txtPass.MaxLength = 9
-            btnOK.Text = "OK"
-            btnCancel.Text = "ｷｬﾝｾﾙ"
-            btnCancel.DialogResult = DialogResult.No
+            frmMs_Get.subInitDialog(Me, "パスワード", New Size(240, 70), btnOK, btnCancel, DialogResult.No, txtPass)
             Me.AcceptButton = btnOK
-            Me.CancelButton = btnCancel
-            Me.Controls.AddRange(New Control() {txtPass, frmMs_Get.fncButtonPanel(btnOK, btnCancel)})
         End Sub
 
         ''' <param name="intCheckPass">照合するパスワード</param>

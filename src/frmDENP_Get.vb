@@ -24,25 +24,13 @@ Public Class frmDENP_Get
     Public gintOut伝票番号 As Integer
     Public gintOut仕入先 As Integer
 
-    Friend WithEvents dgvList As New DataGridView
+    Friend dgvList As New DataGridView
     Friend WithEvents btnOK As New Button
     Private ReadOnly btnCancel As New Button
 
     Public Sub New()
-        Me.Text = "発注伝票検索"
-        Me.StartPosition = FormStartPosition.CenterParent
-        Me.FormBorderStyle = FormBorderStyle.FixedDialog
-        Me.MaximizeBox = False
-        Me.MinimizeBox = False
-        Me.ShowInTaskbar = False
-        Me.Size = New Size(560, 460)
-
-        frmMs_Get.subInitList(dgvList)
-        btnOK.Text = "OK"
-        btnCancel.Text = "ｷｬﾝｾﾙ"
-        btnCancel.DialogResult = DialogResult.Cancel
-        Me.CancelButton = btnCancel
-        Me.Controls.AddRange(New Control() {dgvList, frmMs_Get.fncButtonPanel(btnOK, btnCancel)})
+        frmMs_Get.subInitList(dgvList, btnOK)
+        frmMs_Get.subInitDialog(Me, "発注伝票検索", New Size(560, 420), btnOK, btnCancel, DialogResult.Cancel, dgvList)
     End Sub
 
     ''' <summary> 表示の都度、前回の選択を消して一覧を読む </summary>
@@ -67,7 +55,7 @@ Public Class frmDENP_Get
     End Sub
 
     ''' <summary> 選択した伝票のキーを返す </summary>
-    Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click, dgvList.CellDoubleClick
+    Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
         If dgvList.CurrentRow Is Nothing Then Exit Sub
         With dgvList.CurrentRow
             gintOut処理日付 = .Cells(0).Value
@@ -77,13 +65,6 @@ Public Class frmDENP_Get
         End With
         gblnOutFlag = True
         Me.DialogResult = DialogResult.OK
-    End Sub
-
-    Private Sub dgvList_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles dgvList.KeyDown
-        If e.KeyCode = Keys.Enter Then
-            e.Handled = True
-            btnOK_Click(sender, e)
-        End If
     End Sub
 
 End Class

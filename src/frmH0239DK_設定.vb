@@ -10,14 +10,6 @@ Public Class frmH0239DK_設定
     Private ReadOnly btnCancel As New Button
 
     Public Sub New()
-        Me.Text = "設定"
-        Me.StartPosition = FormStartPosition.CenterParent
-        Me.FormBorderStyle = FormBorderStyle.FixedDialog
-        Me.MaximizeBox = False
-        Me.MinimizeBox = False
-        Me.ShowInTaskbar = False
-        Me.Size = New Size(900, 320)
-
         With dgv項目
             .Dock = DockStyle.Fill
             .AllowUserToAddRows = False
@@ -38,11 +30,7 @@ Public Class frmH0239DK_設定
                 End With
             Next
         End With
-        btnOK.Text = "OK"
-        btnCancel.Text = "ｷｬﾝｾﾙ"
-        btnCancel.DialogResult = DialogResult.Cancel
-        Me.CancelButton = btnCancel
-        Me.Controls.AddRange(New Control() {dgv項目, frmMs_Get.fncButtonPanel(btnOK, btnCancel)})
+        frmMs_Get.subInitDialog(Me, "設定", New Size(900, 280), btnOK, btnCancel, DialogResult.Cancel, dgv項目)
     End Sub
 
     ''' <summary> 編集内容を gudt項目 に戻す </summary>

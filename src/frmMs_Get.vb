@@ -20,32 +20,43 @@ Public Class frmMs_Get
     Public mlngOutCD As Long
     Public mstrOutNM As String = ""
 
-    Friend WithEvents dgvList As New DataGridView
+    Friend dgvList As New DataGridView
     Friend WithEvents btnOK As New Button
     Private ReadOnly lblCond As New Label
     Private ReadOnly btnCancel As New Button
 
     Public Sub New()
-        Me.Text = "マスター一覧"
-        Me.StartPosition = FormStartPosition.CenterParent
-        Me.FormBorderStyle = FormBorderStyle.FixedDialog
-        Me.MaximizeBox = False
-        Me.MinimizeBox = False
-        Me.ShowInTaskbar = False
-        Me.Size = New Size(400, 460)
-
-        subInitList(dgvList)
         lblCond.Dock = DockStyle.Top
         lblCond.Height = 24
-        btnOK.Text = "OK"
-        btnCancel.Text = "ｷｬﾝｾﾙ"
-        btnCancel.DialogResult = DialogResult.Cancel
-        Me.CancelButton = btnCancel
-        Me.Controls.AddRange(New Control() {dgvList, lblCond, fncButtonPanel(btnOK, btnCancel)})
+        subInitList(dgvList, btnOK)
+        subInitDialog(Me, "マスター一覧", New Size(400, 420), btnOK, btnCancel, DialogResult.Cancel, dgvList, lblCond)
     End Sub
 
-    ''' <summary> 一覧の共通設定（読取専用・行選択） </summary>
-    Friend Shared Sub subInitList(ByVal dgv As DataGridView)
+    ''' <summary> ダイアログの共通設定：主な項目と、下に OK・キャンセル </summary>
+    Friend Shared Sub subInitDialog(ByVal frm As Form, ByVal strText As String, ByVal sizClient As Size, ByVal btnOK As Button, ByVal btnCancel As Button,
+                                    ByVal enmCancel As DialogResult, ByVal ParamArray ctlMain() As Control)
+        Dim pnlButton As New FlowLayoutPanel
+        frm.Text = strText
+        frm.StartPosition = FormStartPosition.CenterParent
+        frm.FormBorderStyle = FormBorderStyle.FixedDialog
+        frm.MaximizeBox = False
+        frm.MinimizeBox = False
+        frm.ShowInTaskbar = False
+        frm.ClientSize = sizClient
+        btnOK.Text = "OK"
+        btnCancel.Text = "ｷｬﾝｾﾙ"
+        btnCancel.DialogResult = enmCancel
+        frm.CancelButton = btnCancel
+        pnlButton.Dock = DockStyle.Bottom
+        pnlButton.Height = 36
+        pnlButton.FlowDirection = FlowDirection.RightToLeft
+        pnlButton.Controls.AddRange(New Control() {btnCancel, btnOK})
+        frm.Controls.AddRange(ctlMain)
+        frm.Controls.Add(pnlButton)
+    End Sub
+
+    ''' <summary> 一覧の共通設定（読取専用・行選択、Enter・ダブルクリックで OK） </summary>
+    Friend Shared Sub subInitList(ByVal dgv As DataGridView, ByVal btnOK As Button)
         dgv.Dock = DockStyle.Fill
         dgv.ReadOnly = True
         dgv.AllowUserToAddRows = False
@@ -54,17 +65,13 @@ Public Class frmMs_Get
         dgv.MultiSelect = False
         dgv.SelectionMode = DataGridViewSelectionMode.FullRowSelect
         dgv.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        AddHandler dgv.CellDoubleClick, Sub() btnOK.PerformClick()
+        AddHandler dgv.KeyDown, Sub(sender As Object, e As KeyEventArgs)
+                                    If e.KeyCode <> Keys.Enter Then Exit Sub
+                                    e.Handled = True
+                                    btnOK.PerformClick()
+                                End Sub
     End Sub
-
-    ''' <summary> 下部の OK・キャンセル </summary>
-    Friend Shared Function fncButtonPanel(ByVal btnOK As Button, ByVal btnCancel As Button) As Panel
-        Dim pnl As New FlowLayoutPanel
-        pnl.Dock = DockStyle.Bottom
-        pnl.Height = 36
-        pnl.FlowDirection = FlowDirection.RightToLeft
-        pnl.Controls.AddRange(New Control() {btnCancel, btnOK})
-        Return pnl
-    End Function
 
     ''' <summary> 表示の都度、前回の選択を消して一覧を読む </summary>
     Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
@@ -103,19 +110,12 @@ Public Class frmMs_Get
     End Sub
 
     ''' <summary> 選択行を返す </summary>
-    Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click, dgvList.CellDoubleClick
+    Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
         If dgvList.CurrentRow Is Nothing Then Exit Sub
         mlngOutCD = CLng(dgvList.CurrentRow.Cells(0).Value)
         mstrOutNM = dgvList.CurrentRow.Cells(1).Value.ToString
         mblnOutFlag = True
         Me.DialogResult = DialogResult.OK
-    End Sub
-
-    Private Sub dgvList_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles dgvList.KeyDown
-        If e.KeyCode = Keys.Enter Then
-            e.Handled = True
-            btnOK_Click(sender, e)
-        End If
     End Sub
 
 End Class

@@ -55,9 +55,9 @@ Public Module Ui
         Next
     End Sub
 
-    ''' <summary> ctl にキーを送る（KeyDown） </summary>
-    Public Sub Key(ByVal ctl As Control, ByVal keyData As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {New KeyEventArgs(keyData)})
+    ''' <summary> ctl にキーを送る（KeyDown、又は strEvent の OnKeyUp） </summary>
+    Public Sub Key(ByVal ctl As Control, ByVal keyData As Keys, Optional ByVal strEvent As String = "OnKeyDown")
+        GetType(Control).GetMethod(strEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {New KeyEventArgs(keyData)})
         Pump(2)
     End Sub
 
