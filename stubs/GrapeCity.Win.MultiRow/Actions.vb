@@ -67,9 +67,9 @@ Namespace GrapeCity.Win.MultiRow
 
         Public Shared ReadOnly MoveToFirstCell As New SelectionAction(Sub(g) g.MoveToFirst())
         Public Shared ReadOnly MoveToNextCell As New SelectionAction(Sub(g) g.MoveCell(True))
-        Public Shared ReadOnly MoveToPreviousCell As New SelectionAction(Sub(g) g.MoveCell(False))
+        Friend Shared ReadOnly MoveToPreviousCell As New SelectionAction(Sub(g) g.MoveCell(False))
         Public Shared ReadOnly MoveToPreviousRow As New SelectionAction(Sub(g) g.MoveRow(-1))
-        Public Shared ReadOnly MoveToNextRow As New SelectionAction(Sub(g) g.MoveRow(1))
+        Friend Shared ReadOnly MoveToNextRow As New SelectionAction(Sub(g) g.MoveRow(1))
     End Class
 
     ' Keys bound to actions, looked up before any other key handling.

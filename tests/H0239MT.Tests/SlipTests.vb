@@ -112,6 +112,35 @@ Public Class SlipTests
     End Sub
 
     <Fact>
+    Public Sub Save_LineLimitCharacterCheckAndConfirmation()
+        Ui.Run(Sub()
+                   Using frm As frmH0239DK = Ui.StartForm()
+                       gintMAX発注伝票行 = 1
+                       Dim intDENP As Integer = fncNewSlipKeys(frm)
+                       Dim sbLimit = Ui.AnswerMessage(DialogResult.OK)
+                       Ui.TypeCells(frm, "10", "A,1", "", "", "1", "1", "100", Nothing, "1220")
+                       Assert.Equal("登録は最大 1行までです。  追加出来ません。", sbLimit.ToString)
+                       Assert.Equal(0, frm.mrsMeisai.CurrentRow.Index)
+
+                       Dim sbChar = Ui.AnswerMessage(DialogResult.OK)
+                       frm.CntFP.cntFkey_Down_Chk(12)
+                       Assert.StartsWith("1行目の［ 品番 ］に使用出来ない文字", sbChar.ToString)
+
+                       Ui.ClickCell(frm, 0, "HINBAN")
+                       Ui.TypeCells(frm, "A-1")
+                       gblnIni実行chk = True
+                       Dim sbAsk = Ui.AnswerMessage(DialogResult.No)
+                       frm.CntFP.cntFkey_Down_Chk(12)
+                       Assert.StartsWith("　新規登録処理　を実行", sbAsk.ToString)
+                       Assert.Equal(0, fncLines(intDENP).Rows.Count)
+                       Ui.AnswerMessage(DialogResult.Yes)
+                       frm.CntFP.cntFkey_Down_Chk(12)
+                       Assert.Equal({"A-1"}, fncLines(intDENP).Rows.Cast(Of DataRow).Select(Function(r) r("HINBAN").ToString))
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Change_BehindItsPassword_UpdatesAndRemovesTickedLines()
         Ui.Run(Sub()
                    Using frm As frmH0239DK = Ui.StartForm()
