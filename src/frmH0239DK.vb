@@ -317,6 +317,8 @@ Public Class frmH0239DK
                 If 0 < mrsMeisai.RowCount Then
                     Win.MultiRow.SelectionActions.MoveToFirstCell.Execute(mrsMeisai)
                     mrsMeisai.RowCount = 0
+                    ' 移動時の検証で集計し直した件数・金額を空の明細で戻す
+                    subTotal_Mrs()
                 End If
                 ' Six elements, index 0 unused, so five lines fit before the array has to grow.
                 ReDim gudtMeisai(5)

@@ -61,12 +61,16 @@ Public Class StartTests
     Public Sub Cancel_ClearsTheSlipAndStartsOver()
         Ui.Run(Sub()
                    Using frm As frmH0239DK = Ui.StartForm()
-                       frm.txtSiire.Text = "1001"
                        frm.txtBiko.Text = "メモ"
+                       SlipTests.fncNewSlipKeys(frm)
+                       Ui.TypeCells(frm, "10", "A-100", "赤", "M", "1", "3", "2000", Nothing)
+                       Assert.Equal("3", frm.lblTkosu.Text)
                        frm.CntFP.cntFkey_Down_Chk(3)
                        Assert.Equal("", frm.txtDenp.Text)
                        Assert.Equal(0, frm.mrsMeisai.RowCount)
+                       Assert.Equal("0", frm.lblTkosu.Text)
                        Assert.Equal("", frm.txtBiko.Text)
+                       Assert.True(frm.txtSiire.Enabled)
                        Assert.Same(frm.txtSiire, frm.ActiveControl)
                    End Using
                End Sub)
