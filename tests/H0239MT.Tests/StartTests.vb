@@ -63,7 +63,7 @@ Public Class StartTests
                    Using frm As frmH0239DK = Ui.StartForm()
                        frm.txtBiko.Text = "メモ"
                        SlipTests.fncNewSlipKeys(frm)
-                       Ui.TypeCells(frm, "10", "A-100", "赤", "M", "1", "3", "2000", Nothing)
+                       Ui.TypeCells(frm, "10", "A-100", "赤", "M", "1", "3", "2000", Nothing, "1220")
                        Assert.Equal("3", frm.lblTkosu.Text)
                        frm.CntFP.cntFkey_Down_Chk(3)
                        Assert.Equal("", frm.txtDenp.Text)

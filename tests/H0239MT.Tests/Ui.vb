@@ -38,10 +38,13 @@ Public Module Ui
                            evtDone.Set()
                        End Sub)
             If Not evtDone.Wait(TimeSpan.FromSeconds(60)) Then
+                ' 残ったダイアログを閉じて、次のテストが UI スレッドを使えるようにする
                 Dim strForms As String = ""
-                For Each frm As Form In Application.OpenForms
+                For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList
                     strForms &= " [" & frm.GetType.Name & " " & frm.Text & " " & fncMessageText(frm) & "]"
+                    If frm.Modal Then frm.BeginInvoke(Sub() frm.DialogResult = DialogResult.Cancel)
                 Next
+                evtDone.Wait(TimeSpan.FromSeconds(10))
                 Throw New TimeoutException("UI thread: open forms" & strForms)
             End If
         End Using
