@@ -5,7 +5,6 @@ Imports Npgsql
 Namespace Oracle.DataAccess.Client
 
     Public Class OracleConnection
-        Implements IDisposable
 
         Friend ReadOnly mcnnNpgsql As New NpgsqlConnection
 
@@ -35,10 +34,6 @@ Namespace Oracle.DataAccess.Client
         Public Function BeginTransaction() As OracleTransaction
             Return New OracleTransaction(mcnnNpgsql.BeginTransaction())
         End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            mcnnNpgsql.Dispose()
-        End Sub
 
     End Class
 

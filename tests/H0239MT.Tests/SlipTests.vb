@@ -6,12 +6,17 @@ Public Class SlipTests
     ''' <summary> HACYU の有効な明細（行順） </summary>
     Friend Shared Function fncLines(ByVal intDENP As Integer) As DataTable
         Dim dtb As New DataTable
-        Using cnn As New Oracle.DataAccess.Client.OracleConnection
-            cnn.ConnectionString = gobjCommDB.Xml初期設定.XmlDB接続
-            cnn.Open()
-            clsCommDB.mclsCommDB.pfcSelect(cnn, dtb, "select * from HACYU where DENP = :DENP and DELDATE = 0 order by S_DATE, LINE", "DENP", intDENP)
-        End Using
+        Dim cnn As Oracle.DataAccess.Client.OracleConnection = fncOpen()
+        clsCommDB.mclsCommDB.pfcSelect(cnn, dtb, "select * from HACYU where DENP = :DENP and DELDATE = 0 order by S_DATE, LINE", "DENP", intDENP)
+        cnn.Close()
         Return dtb
+    End Function
+
+    ''' <summary> 設定の DB に接続する（呼出し側で Close） </summary>
+    Private Shared Function fncOpen() As Oracle.DataAccess.Client.OracleConnection
+        Dim cnn As New Oracle.DataAccess.Client.OracleConnection With {.ConnectionString = gobjCommDB.Xml初期設定.XmlDB接続}
+        cnn.Open()
+        Return cnn
     End Function
 
     ''' <summary> 新規：ブランド 1001、処理日付 2026/12/01、空白の伝票番号で Enter（採番）して明細へ </summary>
@@ -38,13 +43,10 @@ Public Class SlipTests
     End Function
 
     Friend Shared Sub subExec(ByVal strSQL As String, ByVal ParamArray objParam() As Object)
-        Using cnn As New Oracle.DataAccess.Client.OracleConnection
-            cnn.ConnectionString = gobjCommDB.Xml初期設定.XmlDB接続
-            cnn.Open()
-            Dim cmd As New Oracle.DataAccess.Client.OracleCommand With {.CommandText = strSQL, .Connection = cnn}
-            clsCommDB.mclsCommDB.psbAddParam(cmd, objParam)
-            cmd.ExecuteNonQuery()
-        End Using
+        Dim cmd As New Oracle.DataAccess.Client.OracleCommand With {.CommandText = strSQL, .Connection = fncOpen()}
+        clsCommDB.mclsCommDB.psbAddParam(cmd, objParam)
+        cmd.ExecuteNonQuery()
+        cmd.Connection.Close()
     End Sub
 
     <Fact>
