@@ -1638,7 +1638,8 @@ Public Class frmH0239DK
     End Sub
     Private Sub cboTanto_DropDownClosed(sender As Object, e As EventArgs) Handles cboTanto.DropDownClosed
         With cboTanto
-            .Width -= lblTantoNM.Width
+            ' Mono raises DropDownClosed again after a choice has moved the focus: narrow once
+            If lblTantoNM.Width < .Width Then .Width -= lblTantoNM.Width
         End With
         txtTenpo.Focus()
     End Sub
@@ -1647,9 +1648,6 @@ Public Class frmH0239DK
         ' in table order with nothing added.
         txtTanto.Text = gdtbTANTO.Rows(cboTanto.SelectedIndex).Item("CD").ToString
         lblTantoNM.Text = gdtbTANTO.Rows(cboTanto.SelectedIndex).Item("NM").ToString
-        With cboTanto
-            .Width -= lblTantoNM.Width
-        End With
         txtTenpo.Focus()
     End Sub
 
@@ -1662,16 +1660,13 @@ Public Class frmH0239DK
     End Sub
     Private Sub cboTenpo_DropDownClosed(sender As Object, e As EventArgs) Handles cboTenpo.DropDownClosed
         With cboTenpo
-            .Width -= lblTenpoNM.Width
+            If lblTenpoNM.Width < .Width Then .Width -= lblTenpoNM.Width
         End With
         txtSiire.Focus()
     End Sub
     Private Sub cboTenpo_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cboTenpo.SelectionChangeCommitted
         txtTenpo.Text = gdtbTENPO.Rows(cboTenpo.SelectedIndex).Item("CD").ToString
         lblTenpoNM.Text = gdtbTENPO.Rows(cboTenpo.SelectedIndex).Item("NM").ToString
-        With cboTenpo
-            .Width -= lblTenpoNM.Width
-        End With
         txtSiire.Focus()
     End Sub
 
@@ -1683,17 +1678,13 @@ Public Class frmH0239DK
     End Sub
     Private Sub cboSiire_DropDownClosed(sender As Object, e As EventArgs) Handles cboSiire.DropDownClosed
         With cboSiire
-            .Width -= lblSiireNM.Width
+            If lblSiireNM.Width < .Width Then .Width -= lblSiireNM.Width
         End With
         txtBiko.Focus()
     End Sub
     Private Sub cboSiire_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cboSiire.SelectionChangeCommitted
         txtSiire.Text = gdtbSIIRE.Rows(cboSiire.SelectedIndex).Item("CD").ToString
         lblSiireNM.Text = gdtbSIIRE.Rows(cboSiire.SelectedIndex).Item("NM").ToString
-
-        With cboSiire
-            .Width -= lblSiireNM.Width
-        End With
         txtBiko.Focus()
     End Sub
 

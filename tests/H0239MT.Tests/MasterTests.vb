@@ -65,12 +65,22 @@ Public Class MasterTests
                        subInvoke(frm.lblSiireCD, "OnClick", EventArgs.Empty)
                        Assert.Equal("", frm.txtSiire.Text)
 
-                       ' the brand combo holds the brand master in code order
+                       ' the brand combo holds the brand master in code order, and opens again after a choice
                        Assert.Equal(3, frm.cboSiire.Items.Count)
-                       frm.cboSiire.SelectedIndex = 1
-                       subInvoke(frm.cboSiire, "OnSelectionChangeCommitted", EventArgs.Empty)
-                       Assert.Equal("1002", frm.txtSiire.Text)
-                       Assert.Equal("ブランドＢ", frm.lblSiireNM.Text)
+                       Dim strExpected() As String = {"", "1002 ブランドＢ", "1003 ブランドＣ"}
+                       Dim intWidth As Integer = frm.cboSiire.Width      ' the designer's 20, scaled with the form
+                       For Each intIdx As Integer In {1, 2}
+                           ' as a click does under Mono: the choice moves the focus, which closes the
+                           ' list, and the mouse-up closes it a second time
+                           frm.cboSiire.Focus()
+                           frm.cboSiire.DroppedDown = True
+                           Ui.Pump(2)
+                           frm.cboSiire.SelectedIndex = intIdx
+                           subInvoke(frm.cboSiire, "OnSelectionChangeCommitted", EventArgs.Empty)
+                           subInvoke(frm.cboSiire, "OnDropDownClosed", EventArgs.Empty)
+                           Assert.Equal(strExpected(intIdx), frm.txtSiire.Text & " " & frm.lblSiireNM.Text)
+                           Assert.Equal(intWidth, frm.cboSiire.Width)
+                       Next
 
                        ' the copy screen's staff field
                        Dim strName As String = ""
