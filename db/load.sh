@@ -9,6 +9,7 @@ if "$BIN/pg_isready" -q -h 127.0.0.1 -p 5432; then
     SOCKET=""                   # a server of the machine's: its own socket and postgres user
     [ -S /tmp/.s.PGSQL.5432 ] && SOCKET="-h /tmp"
 else
+    rm -f "$DATA/postmaster.pid" /tmp/.s.PGSQL.5432.lock   # left by a server that no longer answers
     if [ ! -f "$DATA/PG_VERSION" ]; then
         mkdir -p "$DATA" && chown postgres "$DATA"
         su postgres -c "$BIN/initdb -D $DATA -A trust -E UTF8 --locale=C.UTF-8" >/dev/null
