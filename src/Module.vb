@@ -348,6 +348,7 @@ Module modMyTool
         strNowDate = Format(Now, "yyyyMMdd")
         ' Empty input means today, with slashes.
         If strCheckDate = "" Then Return Format(Now, "yyyy/MM/dd")
+        If Not IsNumeric(strCheckDate) Then Return ""
         Select Case Len(strCheckDate)
             Case 1, 2
                 ' Missing leading digits come from today's yyyyMMdd; with 2 digits only the day is
@@ -366,8 +367,8 @@ Module modMyTool
             Case 8
                 lngReturnDate = CInt(strCheckDate)
         End Select
-        ' Lengths over 8 leave the value at 0, which fails IsDate, so "" is returned; non-numeric
-        ' text makes CInt throw.
+        ' Lengths over 8 leave the value at 0, which fails IsDate, so "" is returned, as it is for
+        ' non-numeric text above.
         If IsDate(Format(lngReturnDate, "####/##/##")) Then Return Format(lngReturnDate, "####/##/##")
 
         Return ""

@@ -1994,10 +1994,11 @@ Public Class frmH0239DK
                 End If
             Case "NDATE"
                 strDate = ""
-                ' A blank or 0 delivery date on a later row copies the date of the line above.
+                ' A blank or 0 delivery date (Val of text without leading digits) on a later row copies
+                ' the date of the line above.
                 ' Dates are stored as eight-digit integers and shown through the 0000/00/00 mask,
                 ' so 12345678 appears as 1234/56/78.
-                If fncCheck_CInt(strInput) = 0 And 0 < intRow Then
+                If Val(strInput) = 0 And 0 < intRow Then
                     strInput = gudtMeisai(intRow).intNDATE.ToString
                 End If
 

@@ -45,6 +45,7 @@ Public Class MasterTests
         Assert.Equal(Format(Today, "yyyy") & "/03/15", fcCheckDate("315"))
         Assert.Equal("2026/12/24", fcCheckDate("261224"))
         Assert.Equal("", fcCheckDate("20261301"))
+        Assert.Equal("", fcCheckDate("abc"))
         Assert.Equal("", fncCheckPrinter("no such printer"))
         Assert.Equal("未登録", fncGetNM_MyTable(New DataTable, 1))
     End Sub

@@ -119,8 +119,14 @@ Public Class SlipTests
                    Using frm As frmH0239DK = Ui.StartForm()
                        gintMAX発注伝票行 = 1
                        Dim intDENP As Integer = fncNewSlipKeys(frm)
+                       Ui.TypeCells(frm, "10", "A,1", "", "", "1", "1", "100", Nothing)
+                       ' a delivery date that is no number is refused and the cell kept
+                       Dim sbDate = Ui.AnswerMessage(DialogResult.OK)
+                       Ui.TypeCells(frm, "2026-12-20")
+                       Assert.Equal("日付の値が不正です", sbDate.ToString)
+                       Assert.Equal("NDATE", frm.mrsMeisai.CurrentCell.Name)
                        Dim sbLimit = Ui.AnswerMessage(DialogResult.OK)
-                       Ui.TypeCells(frm, "10", "A,1", "", "", "1", "1", "100", Nothing, "1220")
+                       Ui.TypeCells(frm, "1220")
                        Assert.Equal("登録は最大 1行までです。  追加出来ません。", sbLimit.ToString)
                        Assert.Equal(0, frm.mrsMeisai.CurrentRow.Index)
 
@@ -137,7 +143,7 @@ Public Class SlipTests
                        Assert.Equal(0, fncLines(intDENP).Rows.Count)
                        Ui.AnswerMessage(DialogResult.Yes)
                        frm.CntFP.cntFkey_Down_Chk(12)
-                       Assert.Equal({"A-1"}, fncLines(intDENP).Rows.Cast(Of DataRow).Select(Function(r) r("HINBAN").ToString))
+                       Assert.Equal({"A-1 20261220"}, fncLines(intDENP).Rows.Cast(Of DataRow).Select(Function(r) r("HINBAN").ToString & " " & r("NDATE").ToString))
                    End Using
                End Sub)
     End Sub
