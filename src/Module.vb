@@ -278,7 +278,6 @@ Module modMyTool
 
             '取消時以外はエラーメッセージを表示
             If (strErrMsg <> "") AndAlso (blnChk_Cancel = False) Then
-                strErrMsg = "商品コードのチェックディジット エラー"
                 MessageBox.Show(strErrMsg, "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
         End With
@@ -293,7 +292,7 @@ Module modMyTool
         Dim strWork As String = "" & strSorce
 
         '--- バイト数計算
-        intBS = System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(strSorce)
+        intBS = System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(strWork)
 
         ' Only pads; text already at or over intWidth bytes is returned unchanged, not trimmed.
         If intWidth > intBS Then

@@ -696,7 +696,7 @@ Public Class frmH0239DK
                             strMsg = "パスワードが違います。担当者入力できません"
                             MessageBox.Show(strMsg, "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                             mblnERR_On = True
-                            Call fnc検索ByMasterGet(Me, 0)
+                            Call fnc検索ByMasterGet(Me, -14)
 
                         End If
                     End If
@@ -704,7 +704,7 @@ Public Class frmH0239DK
             Else                                            ' Nothing
                 CntHP.mcntHP_NAME(9) = "担当者未登録"
                 mblnERR_On = True
-                Call fnc検索ByMasterGet(Me, 0)
+                Call fnc検索ByMasterGet(Me, -14)
 
             End If
         End If
@@ -1402,7 +1402,7 @@ Public Class frmH0239DK
         Dim strMsg As String = ""
         Dim intI As Integer
 
-        For intI = 3 To 9
+        For intI = 2 To 9
             Select Case intI
                 Case 5  '備考
                     Continue For
@@ -2434,6 +2434,7 @@ Public Class frmH0239DK
             If rcdMate IsNot Nothing AndAlso rcdMate.IsClosed = False Then
                 rcdMate.Close()
             End If
+            cmdMate.Dispose()
         End Try
         Return intReturn
 

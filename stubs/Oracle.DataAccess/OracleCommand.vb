@@ -53,9 +53,17 @@ Namespace Oracle.DataAccess.Client
             Return cmd
         End Function
 
+        ' The Npgsql command behind the last ExecuteReader, released by Dispose
+        Private mcmdReader As NpgsqlCommand
+
         Public Function ExecuteReader() As OracleDataReader
-            Return New OracleDataReader(fncNpgsqlCommand().ExecuteReader())
+            mcmdReader = fncNpgsqlCommand()
+            Return New OracleDataReader(mcmdReader.ExecuteReader())
         End Function
+
+        Public Sub Dispose()
+            If mcmdReader IsNot Nothing Then mcmdReader.Dispose()
+        End Sub
 
         Public Function ExecuteNonQuery() As Integer
             Using cmd As NpgsqlCommand = fncNpgsqlCommand()

@@ -46,6 +46,11 @@ Public Class KeyFieldTests
                        Assert.Equal("入力の値が正しくありません", fncEnter(frm.txtTenpo, "12a", True))
                        fncEnter(frm.txtTenpo, "101")
                        Assert.False(frm.txtTenpo.NnsErrValue)
+
+                       ' a blank staff code is asked for before the slip number is taken
+                       frm.txtTanto.Text = ""
+                       Assert.Equal("担当者の入力がありません", fncEnter(frm.txtDenp, "1", True))
+                       Assert.Same(frm.txtTanto, frm.ActiveControl)
                    End Using
                End Sub)
     End Sub

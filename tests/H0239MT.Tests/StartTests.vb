@@ -24,8 +24,13 @@ Public Class StartTests
     Public Sub StaffChange_WithPassword_ThenCloseSavesStaff()
         Dim str元 As String = IO.File.ReadAllText(mstr共通設定)
         Try
+            IO.File.WriteAllText(mstr共通設定, str元.Replace("<Xml担当者>1<", "<Xml担当者>99<"))
             Ui.Run(Sub()
-                       Dim frm As frmH0239DK = Ui.StartForm()
+                       ' an unregistered staff at start opens the staff list, and the choice is taken
+                       Dim frm As frmH0239DK = Ui.StartForm(Sub() Ui.AnswerList(1))
+                       Assert.Equal(1L, glngIni担当者)
+                       Assert.Equal("山田 太郎", frm.CntHP.mcntHP_NAME(9))
+
                        ' Shift+F1: staff 2 from the list, then its password 4321
                        Ui.AnswerList(2)
                        Ui.AnswerPassword("4321")

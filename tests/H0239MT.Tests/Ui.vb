@@ -82,8 +82,8 @@ Public Module Ui
         Pump(2)
     End Sub
 
-    ''' <summary> 主画面を開き、開始処理（DB・一覧・担当者）が終わるまで待つ </summary>
-    Public Function StartForm() As frmH0239DK
+    ''' <summary> 主画面を開き、開始処理（DB・一覧・担当者）が終わるまで待つ。actAnswers は開始中のダイアログへの答え </summary>
+    Public Function StartForm(Optional ByVal actAnswers As Action = Nothing) As frmH0239DK
         ' Mono makes the main screen the owner of the module's dialogs, so closing the screen of an
         ' earlier test disposed them
         If gFrmMs_Get.IsDisposed Then gFrmMs_Get = New frmMs_Get
@@ -91,6 +91,7 @@ Public Module Ui
         If gobjPassWord.IsDisposed Then gobjPassWord = New FrmPassWard.frmPassW
         mAnswers.Clear()
         mlstAnswered.Clear()
+        If actAnswers IsNot Nothing Then actAnswers()
         Dim frm As New frmH0239DK
         frm.Show()
         For intI As Integer = 1 To 200
