@@ -337,10 +337,8 @@ Public Class frmH0239DK
             Case Keys.ShiftKey                                  ' SHIFTキー（ＦＵＮＣパネル）
                 CntFP.cntsubFP_Disp(2)
 
-            ' Keys.F1 is 112 and Keys.F24 is 135, so subtracting 111 gives the panel number 1 to
-            ' 24; F12 (123) becomes 12.
-            Case 112 To 135                                     ' F1キー〜F24キー
-                CntFP.cntFkey_Down_Chk(e.KeyCode - 111)
+            Case Keys.F1 To Keys.F24                            ' F1キー〜F24キー
+                CntFP.cntFkey_Down_Chk(e.KeyCode - Keys.F1 + 1)
 
             Case Keys.Up                                        ' ↑キー
                 If Me.ActiveControl Is mrsMeisai Then
