@@ -561,16 +561,16 @@ Public Class frmH0239DK
         ' XMLシリアライザを作成する
         Dim objSerializer As New System.Xml.Serialization.XmlSerializer(GetType(XmlData))
         '特別の場合、変換
-        mXml画面定義.Xml担当者 = fncMake1Line(gudt項目(2))
+        mXml画面定義.Xml担当者 = fncMake1Line(gudt項目(KeyCtrl.担当者))
         ' The gudt項目 index of each field must match the one used in subXml_to_項目Data, or settings
         ' swap between fields on the next load.
-        mXml画面定義.Xml店舗 = fncMake1Line(gudt項目(3))
-        mXml画面定義.Xml仕入先 = fncMake1Line(gudt項目(4))
-        mXml画面定義.Xml備考 = fncMake1Line(gudt項目(5))
-        mXml画面定義.Xml掛率 = fncMake1Line(gudt項目(6))
-        mXml画面定義.Xml発注区分 = fncMake1Line(gudt項目(7))
-        mXml画面定義.Xml処理日付 = fncMake1Line(gudt項目(8))
-        mXml画面定義.Xml伝票番号 = fncMake1Line(gudt項目(9))
+        mXml画面定義.Xml店舗 = fncMake1Line(gudt項目(KeyCtrl.店舗))
+        mXml画面定義.Xml仕入先 = fncMake1Line(gudt項目(KeyCtrl.仕入先))
+        mXml画面定義.Xml備考 = fncMake1Line(gudt項目(KeyCtrl.備考))
+        mXml画面定義.Xml掛率 = fncMake1Line(gudt項目(KeyCtrl.掛率))
+        mXml画面定義.Xml発注区分 = fncMake1Line(gudt項目(KeyCtrl.発注区分))
+        mXml画面定義.Xml処理日付 = fncMake1Line(gudt項目(KeyCtrl.処理日付))
+        mXml画面定義.Xml伝票番号 = fncMake1Line(gudt項目(KeyCtrl.伝票番号))
 
         ' シリアル化し、XMLファイルに保存する
         objSerializer.Serialize(objStreamWriter, mXml画面定義)
@@ -926,14 +926,14 @@ Public Class frmH0239DK
             .txtSDate.Tag = KeyCtrl.処理日付
             .txtDenp.Tag = KeyCtrl.伝票番号
 
-            mctrlKey(2) = .txtTanto             '担当者ｺｰﾄﾞ
-            mctrlKey(3) = .txtTenpo             '発注店ｺｰﾄﾞ
-            mctrlKey(4) = .txtSiire             'ブランド
-            mctrlKey(5) = .txtBiko          '備考
-            mctrlKey(6) = .txt掛率          '掛率
-            mctrlKey(7) = .txt発注区分          '発注区分
-            mctrlKey(8) = .txtSDate          '処理日付
-            mctrlKey(9) = .txtDenp         '伝票番号
+            mctrlKey(KeyCtrl.担当者) = .txtTanto             '担当者ｺｰﾄﾞ
+            mctrlKey(KeyCtrl.店舗) = .txtTenpo             '発注店ｺｰﾄﾞ
+            mctrlKey(KeyCtrl.仕入先) = .txtSiire             'ブランド
+            mctrlKey(KeyCtrl.備考) = .txtBiko          '備考
+            mctrlKey(KeyCtrl.掛率) = .txt掛率          '掛率
+            mctrlKey(KeyCtrl.発注区分) = .txt発注区分          '発注区分
+            mctrlKey(KeyCtrl.処理日付) = .txtSDate          '処理日付
+            mctrlKey(KeyCtrl.伝票番号) = .txtDenp         '伝票番号
         End With
 
     End Sub
@@ -1081,21 +1081,21 @@ Public Class frmH0239DK
         Dim strSplit() As String
 
         strSplit = Split(mXml画面定義.Xml担当者, ",")
-        Call sub各項目定義変換処理(strSplit, 2)  '
+        Call sub各項目定義変換処理(strSplit, KeyCtrl.担当者)  '
         strSplit = Split(mXml画面定義.Xml店舗, ",")
-        Call sub各項目定義変換処理(strSplit, 3)  '
+        Call sub各項目定義変換処理(strSplit, KeyCtrl.店舗)  '
         strSplit = Split(mXml画面定義.Xml仕入先, ",")
-        Call sub各項目定義変換処理(strSplit, 4)  '
+        Call sub各項目定義変換処理(strSplit, KeyCtrl.仕入先)  '
         strSplit = Split(mXml画面定義.Xml備考, ",")
-        Call sub各項目定義変換処理(strSplit, 5)  '
+        Call sub各項目定義変換処理(strSplit, KeyCtrl.備考)  '
         strSplit = Split(mXml画面定義.Xml掛率, ",")
-        Call sub各項目定義変換処理(strSplit, 6)  '
+        Call sub各項目定義変換処理(strSplit, KeyCtrl.掛率)  '
         strSplit = Split(mXml画面定義.Xml発注区分, ",")
-        Call sub各項目定義変換処理(strSplit, 7)  '
+        Call sub各項目定義変換処理(strSplit, KeyCtrl.発注区分)  '
         strSplit = Split(mXml画面定義.Xml処理日付, ",")
-        Call sub各項目定義変換処理(strSplit, 8)  '
+        Call sub各項目定義変換処理(strSplit, KeyCtrl.処理日付)  '
         strSplit = Split(mXml画面定義.Xml伝票番号, ",")
-        Call sub各項目定義変換処理(strSplit, 9)  '
+        Call sub各項目定義変換処理(strSplit, KeyCtrl.伝票番号)  '
 
     End Sub
 
@@ -1124,14 +1124,14 @@ Public Class frmH0239DK
     Private Sub sub画面項目セット処理()
 
         With Me
-            Call subSet画面項目属性(2, .lblTantoCD, .txtTanto, .lblTantoNM)
-            Call subSet画面項目属性(3, .lblTenpoCD, .txtTenpo, .lblTenpoNM)
-            Call subSet画面項目属性(4, .lblSiireCD, .txtSiire, .lblSiireNM)
-            Call subSet画面項目属性(5, .lblBiko, .txtBiko)
-            Call subSet画面項目属性(6, .lbl掛率, .txt掛率)
-            Call subSet画面項目属性(7, .lbl発注区分, .txt発注区分)
-            Call subSet画面項目属性(8, .lblSDate, .txtSDate)
-            Call subSet画面項目属性(9, .lblDenp, .txtDenp)
+            Call subSet画面項目属性(KeyCtrl.担当者, .lblTantoCD, .txtTanto, .lblTantoNM)
+            Call subSet画面項目属性(KeyCtrl.店舗, .lblTenpoCD, .txtTenpo, .lblTenpoNM)
+            Call subSet画面項目属性(KeyCtrl.仕入先, .lblSiireCD, .txtSiire, .lblSiireNM)
+            Call subSet画面項目属性(KeyCtrl.備考, .lblBiko, .txtBiko)
+            Call subSet画面項目属性(KeyCtrl.掛率, .lbl掛率, .txt掛率)
+            Call subSet画面項目属性(KeyCtrl.発注区分, .lbl発注区分, .txt発注区分)
+            Call subSet画面項目属性(KeyCtrl.処理日付, .lblSDate, .txtSDate)
+            Call subSet画面項目属性(KeyCtrl.伝票番号, .lblDenp, .txtDenp)
 
         End With
     End Sub
@@ -1328,12 +1328,12 @@ Public Class frmH0239DK
     Private Sub subInit_KeyControl(ByVal bln初期化 As Boolean)
         Dim intI As Integer
 
-        For intI = 2 To 9
+        For intI = KeyCtrl.担当者 To KeyCtrl.伝票番号
             ' On a partial reset, only fields with intInit above 0 are rewritten.
             If gudt項目(intI).intInit > 0 Or bln初期化 Then
                 mblnChk_Cancel = True
                 Select Case intI
-                    Case 3  '店舗
+                    Case KeyCtrl.店舗  '店舗
                         If gintIni処理店舗 <> 99999 Then
                             mctrlKey(intI).Text = gintIni処理店舗.ToString
                             lblTenpoNM.Text = fncGetNM_MyTable(gdtbTENPO, gintIni処理店舗)
@@ -1344,14 +1344,14 @@ Public Class frmH0239DK
 
                         mctrlKey(intI).Text = gintIni店舗.ToString
                         lblTenpoNM.Text = fncGetNM_MyTable(gdtbTENPO, gintIni店舗)
-                    Case 4  ' ブランド
+                    Case KeyCtrl.仕入先  ' ブランド
 
                         mctrlKey(intI).Text = gudt項目(intI).strNewSet
                         lblSiireNM.Text = ""
-                    Case 2  '担当者 
+                    Case KeyCtrl.担当者  '担当者 
                         mctrlKey(intI).Text = glngIni担当者.ToString
                         lblTantoNM.Text = fncGetNM_MyTable(gdtbTANTO, glngIni担当者)
-                    Case 8
+                    Case KeyCtrl.処理日付
                         ' A default of 0 leaves the date blank; any other value puts today's date
                         ' in yyyy/MM/dd.
                         If 0 = fncCheck_CInt(gudt項目(intI).strNewSet) Then
@@ -1375,20 +1375,20 @@ Public Class frmH0239DK
         Dim intI As Integer
 
 
-        For intI = 2 To 9
+        For intI = KeyCtrl.担当者 To KeyCtrl.伝票番号
             ' Focus goes to the first key field with intFocus above 0, or to the store field if
             ' that one is disabled; with none set, the store field gets it.
             If gudt項目(intI).intFocus > 0 Then
                 If mctrlKey(intI).Enabled = True Then
                     mctrlKey(intI).Focus()
                 Else
-                    mctrlKey(3).Focus()
+                    mctrlKey(KeyCtrl.店舗).Focus()
                 End If
                 mblnChk_Cancel = False
                 Exit Sub
             End If
         Next intI
-        mctrlKey(3).Focus() '発注店
+        mctrlKey(KeyCtrl.店舗).Focus() '発注店
         mblnChk_Cancel = False
 
     End Sub
@@ -1400,9 +1400,9 @@ Public Class frmH0239DK
         Dim strMsg As String = ""
         Dim intI As Integer
 
-        For intI = 2 To 9
+        For intI = KeyCtrl.担当者 To KeyCtrl.伝票番号
             Select Case intI
-                Case 5  '備考
+                Case KeyCtrl.備考  '備考
                     Continue For
             End Select
 
@@ -1411,25 +1411,25 @@ Public Class frmH0239DK
                 '     データの確認
                 ' =============================
                 Select Case intI
-                    Case 3  '発注店
+                    Case KeyCtrl.店舗  '発注店
                         strMsg = "発注店 番号の入力がありません"
                         Exit For
-                    Case 4  '取引先
+                    Case KeyCtrl.仕入先  '取引先
                         strMsg = "ブランドの入力がありません"
                         Exit For
-                    Case 2  '担当者 
+                    Case KeyCtrl.担当者  '担当者 
                         strMsg = "担当者の入力がありません"
                         Exit For
 
-                    Case 8  '
+                    Case KeyCtrl.処理日付  '
                         strMsg = "発注日付の入力がありません"
                         Exit For
 
-                    Case 7  '
+                    Case KeyCtrl.発注区分  '
                         strMsg = "発注区分の入力がありません"
                         Exit For
 
-                    Case 9  '
+                    Case KeyCtrl.伝票番号  '
                         strMsg = "連続番号の入力がありません"
                         Exit For
 
@@ -1450,17 +1450,17 @@ Public Class frmH0239DK
         '担当者
         If strMsg = "" AndAlso fncGetNM_MyTable(gdtbTANTO, CInt(txtTanto.Text)) = "未登録" Then
             strMsg = "担当者番号の登録がありません"
-            intI = 2
+            intI = KeyCtrl.担当者
         End If
         '発注店
         If fncGetNM_MyTable(gdtbTENPO, CInt(txtTenpo.Text)) = "未登録" Then
             strMsg = "発注店 番号の登録がありません"
-            intI = 3
+            intI = KeyCtrl.店舗
         End If
 
         If strMsg = "" AndAlso fncGetNM_MyTable(gdtbSIIRE, CInt(txtSiire.Text)) = "未登録" Then
             strMsg = "ブランドの登録がありません"
-            intI = 4
+            intI = KeyCtrl.仕入先
 
         End If
         If strMsg <> "" Then
@@ -1469,7 +1469,7 @@ Public Class frmH0239DK
             Return False
         Else
             ' A slip number of 0 fails without a message.
-            If CInt(mctrlKey(9).Text.Trim) = 0 Then
+            If CInt(mctrlKey(KeyCtrl.伝票番号).Text.Trim) = 0 Then
                 Return False
             End If
         End If

@@ -24,7 +24,7 @@ Public Class frmH0239DK_設定
             .Columns.Add("strNewSet", "初期値")
             .Columns.Add("strMemo1", "メモ1")
             .Columns.Add("strMemo2", "メモ2")
-            For intI As Integer = 2 To 9
+            For intI As Integer = KeyCtrl.担当者 To KeyCtrl.伝票番号
                 With gudt項目(intI)
                     dgv項目.Rows.Add(.strName, .intLevel, .intInit, .intIndex, .intTabStop, .intFocus, .strNewSet, .strMemo1, .strMemo2)
                 End With
@@ -36,8 +36,8 @@ Public Class frmH0239DK_設定
     ''' <summary> 編集内容を gudt項目 に戻す </summary>
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
         dgv項目.EndEdit()
-        For intI As Integer = 2 To 9
-            With dgv項目.Rows(intI - 2)
+        For intI As Integer = KeyCtrl.担当者 To KeyCtrl.伝票番号
+            With dgv項目.Rows(intI - KeyCtrl.担当者)
                 gudt項目(intI).strName = "" & .Cells("strName").Value
                 gudt項目(intI).intLevel = Val("" & .Cells("intLevel").Value)
                 gudt項目(intI).intInit = Val("" & .Cells("intInit").Value)
