@@ -289,9 +289,9 @@ Public Class frmH0239DK
                 End If
 
 
-                .lblTenpoNM.BackColor = Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
-                .lblSiireNM.BackColor = Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
-                .lblTantoNM.BackColor = Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+                .lblTenpoNM.BackColor = Color.FromArgb(192, 255, 255)
+                .lblSiireNM.BackColor = Color.FromArgb(192, 255, 255)
+                .lblTantoNM.BackColor = Color.FromArgb(192, 255, 255)
 
                 ' 機能ボタンの設定
                 mblnFkeyUse(1) = True
@@ -1022,7 +1022,7 @@ Public Class frmH0239DK
     ''' </summary>
     Private Sub subSet_MrsPropaty()
         With Me.mrsMeisai
-            .AlternatingRowsDefaultCellStyle.GradientColors = New Color() {System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))}
+            .AlternatingRowsDefaultCellStyle.GradientColors = New Color() {Color.FromArgb(192, 255, 255), Color.FromArgb(192, 255, 255)}
             .AlternatingRowsDefaultCellStyle.GradientDirection = Win.MultiRow.GradientDirection.Center
             .AlternatingRowsDefaultCellStyle.GradientStyle = Win.MultiRow.GradientStyle.Vertical
             .ShortcutKeyManager.Register(Win.MultiRow.SelectionActions.MoveToNextCell, Keys.Return)
