@@ -125,10 +125,10 @@ Public Class frmCopyDenp
         ' This is the background of the name and line-count labels. Caption labels keep the
         ' default color and so keep their text. A name label given another color would no longer
         ' be cleared.
-        Dim BackColorGray As Color = Color.FromArgb(192, 255, 255)
+        Dim BackColorNM As Color = Color.FromArgb(192, 255, 255)
         For Each ctl In Me.GroupBox1.Controls
             If ctl.GetType Is GetType(NnsTextBox.NnsTextBox) _
-                Or ctl.BackColor = BackColorGray Then
+                Or ctl.BackColor = BackColorNM Then
                 ctl.Text = ""
             End If
         Next ctl
@@ -136,7 +136,7 @@ Public Class frmCopyDenp
         'グループボックス2配下
         For Each ctl In Me.GroupBox2.Controls
             If ctl.GetType Is GetType(NnsTextBox.NnsTextBox) _
-                Or ctl.BackColor = BackColorGray Then
+                Or ctl.BackColor = BackColorNM Then
                 ctl.Text = ""
             End If
         Next ctl

@@ -669,24 +669,24 @@ Public Class frmH0239DK
         mblnERR_On = True
         If mblnChk_Cancel = False Then
 
-            Dim str担当者CD As Long
-            str担当者CD = CLng(CntHP.mcntHP_NAME(8))
+            Dim lng担当者CD As Long
+            lng担当者CD = CLng(CntHP.mcntHP_NAME(8))
             gobjTanto.mintKAISYA = gintIni会社
-            gobjTanto.mlngCD = str担当者CD
+            gobjTanto.mlngCD = lng担当者CD
             blnNum = gobjTanto.fncTANTO_Check()
             If blnNum Then
                 If blnCheck = False Then
-                    Call subTANTO_OK(str担当者CD)
+                    Call subTANTO_OK(lng担当者CD)
                 Else
                     ' The password dialog is shown only when blnCheck is True and the staff record
                     ' has a non-zero password.
                     If gobjTanto.mintPassWord = 0 Then
-                        Call subTANTO_OK(str担当者CD)
+                        Call subTANTO_OK(lng担当者CD)
                     Else
                         'Password入力の場合
                         Call gobjPassWord.ShowDialog()
                         If gobjTanto.mintPassWord = gobjPassWord.mintPassWord Then
-                            Call subTANTO_OK(str担当者CD)
+                            Call subTANTO_OK(lng担当者CD)
                         Else
                             'PassWordが違う
                             Dim strMsg As String
@@ -1283,7 +1283,7 @@ Public Class frmH0239DK
     ''' <remarks></remarks>
     Private Function fncGetNM(bln未登録_許可 As Boolean, ByVal sender As Object, ByRef strNM As String, ByVal dtb As DataTable) As Integer
         Dim NnsTxt As NnsTextBox.NnsTextBox
-        Dim intInput As Object
+        Dim objInput As Object
         Dim strMsg As String
         NnsTxt = DirectCast(sender, NnsTextBox.NnsTextBox)
 
@@ -1297,11 +1297,11 @@ Public Class frmH0239DK
             NnsTxt.Focus()
             mblnERR_On = True                               ' エラー有り
         Else
-            intInput = NnsTxt.Text
-            strMsg = fncGetNM_MyTable(dtb, intInput)
+            objInput = NnsTxt.Text
+            strMsg = fncGetNM_MyTable(dtb, objInput)
             ' 未登録 is the text fncGetNM_MyTable returns for a code that is not in the table.
             If strMsg <> "未登録" Then
-                NnsTxt.Text = intInput.ToString
+                NnsTxt.Text = objInput.ToString
                 mblnERR_On = False
                 strNM = strMsg
                 fncGetNM = 1
@@ -1969,13 +1969,13 @@ Public Class frmH0239DK
                 decInput = Val(strInput)
                 subCell_UKIN(intRow, decInput)
                 If gudtMeisai(intRow + 1).decDKIN = 0 Then
-                    Dim intS率 As Decimal
-                    intS率 = fncCheck_CInt(txt掛率.Text)
+                    Dim decS率 As Decimal
+                    decS率 = fncCheck_CInt(txt掛率.Text)
                     ' Cost is derived from retail only while the line has no cost yet. The rate
                     ' field is used as a percentage, and Int drops the fraction: retail 1,999 at
                     ' rate 55 gives 1,099.45, which is stored as 1,099. Later retail changes leave
                     ' an existing cost alone.
-                    decDKIN = Int(gudtMeisai(intRow + 1).decUKIN * intS率 / 100)
+                    decDKIN = Int(gudtMeisai(intRow + 1).decUKIN * decS率 / 100)
                     subCell_DKIN(intRow, decDKIN)
                 End If
 
