@@ -751,11 +751,9 @@ Public Class frmH0239DK
         If enmMode <> 処理Mode.削除 Then
             If Not fncCheck_HeddaKeyValue() Then Return False                       ' Keyデータのチェック
             '
-            Dim ResultC As Integer
-            ResultC = CheckErrChar()
             ' Exit Function returns False, the default for Boolean; CheckErrChar has already shown
             ' its message.
-            If 0 < ResultC Then Exit Function
+            If 0 < CheckErrChar() Then Exit Function
         End If
         If gblnIni実行chk Then
             '確認メッセージを表示する
@@ -2057,8 +2055,7 @@ Public Class frmH0239DK
                 gudtMeisai(intMRow + 1).intKISETU = gudtMeisai(i商品一致 + 1).intKISETU
                 gudtMeisai(intMRow + 1).intNDATE = gudtMeisai(i商品一致 + 1).intNDATE
             Else
-                Dim i発注一致 As Integer
-                i発注一致 = CheckHinban(strHINBAN, intMRow) '過去の発注データチェック
+                CheckHinban(strHINBAN, intMRow) '過去の発注データチェック
             End If
 
         End If
