@@ -8,7 +8,7 @@ Module modMyTool
                              ByVal intDate As Integer) As Decimal
 
         Dim intTaxNO As Integer = 1
-        Dim dec税込額 As Decimal = 0
+        Dim dec税率 As Decimal = 0
         Dim blnRtn As Boolean = True     '戻り値
         Dim strMsg As String
 
@@ -36,9 +36,9 @@ Module modMyTool
                     ' ZDATE onward RITU2 applies, so intDate must use the same integer form as
                     ' ZDATE.
                     If .mintZDATE = 0 Or .mintZDATE > intDate Then
-                        dec税込額 = .mdecRITU1
+                        dec税率 = .mdecRITU1
                     Else
-                        dec税込額 = .mdecRITU2
+                        dec税率 = .mdecRITU2
                     End If
                 End If
             End With
@@ -57,7 +57,7 @@ Module modMyTool
             .mintInKeta = 0
             ' The rate goes over as a whole number; CInt rounds a fractional rate to the nearest
             ' integer, ties to even.
-            .mintTAX = CInt(dec税込額)
+            .mintTAX = CInt(dec税率)
             .subTAXIN()
         End With
 
@@ -72,7 +72,7 @@ Module modMyTool
                              ByVal intDate As Integer) As Decimal
 
         Dim intTaxNO As Integer = 1
-        Dim dec税抜額 As Decimal = 0
+        Dim dec税率 As Decimal = 0
         Dim blnRtn As Boolean = True     '戻り値
         Dim strMsg As String
 
@@ -98,9 +98,9 @@ Module modMyTool
                     ' Same rule as the tax-inclusive path: RITU2 from ZDATE onward, RITU1 before
                     ' it or when ZDATE is 0.
                     If .mintZDATE = 0 Or .mintZDATE > intDate Then
-                        dec税抜額 = .mdecRITU1
+                        dec税率 = .mdecRITU1
                     Else
-                        dec税抜額 = .mdecRITU2
+                        dec税率 = .mdecRITU2
                     End If
                 End If
             End With
@@ -117,7 +117,7 @@ Module modMyTool
             .mdecTAXInData = dec税込額
             .mintInType = int端数処理
             .mintInKeta = 0
-            .mintTAX = CInt(dec税抜額)
+            .mintTAX = CInt(dec税率)
             .subTAXOut()
         End With
 
@@ -339,7 +339,7 @@ Module modMyTool
 
     '--- 日付チェック
     Public Function fcCheckDate(strValue As String) As String
-        Dim lngReturnDate As Integer
+        Dim intReturnDate As Integer
         Dim strNowDate As String
         Dim strCheckDate As String
 
@@ -352,23 +352,23 @@ Module modMyTool
             Case 1, 2
                 ' Missing leading digits come from today's yyyyMMdd; with 2 digits only the day is
                 ' typed, so year and month are today's.
-                lngReturnDate = CInt(strNowDate.Substring(0, 6)) * 100 + CInt(strCheckDate)
+                intReturnDate = CInt(strNowDate.Substring(0, 6)) * 100 + CInt(strCheckDate)
             Case 3, 4
                 ' With 3 or 4 digits the typed value is month and day, e.g. 315 becomes the
                 ' current year times 10000 plus 315.
-                lngReturnDate = CInt(strNowDate.Substring(0, 4)) * 10000 + CInt(strCheckDate)
+                intReturnDate = CInt(strNowDate.Substring(0, 4)) * 10000 + CInt(strCheckDate)
             Case 5, 6
                 ' With 5 or 6 digits the current century's first two digits are added in front of
                 ' yyMMdd.
-                lngReturnDate = CInt(strNowDate.Substring(0, 2)) * 1000000 + CInt(strCheckDate)
+                intReturnDate = CInt(strNowDate.Substring(0, 2)) * 1000000 + CInt(strCheckDate)
             Case 7
-                lngReturnDate = CInt(strNowDate.Substring(0, 1)) * 10000000 + CInt(strCheckDate)
+                intReturnDate = CInt(strNowDate.Substring(0, 1)) * 10000000 + CInt(strCheckDate)
             Case 8
-                lngReturnDate = CInt(strCheckDate)
+                intReturnDate = CInt(strCheckDate)
         End Select
         ' Lengths over 8 leave the value at 0, which fails IsDate, so "" is returned, as it is for
         ' non-numeric text above.
-        If IsDate(Format(lngReturnDate, "####/##/##")) Then Return Format(lngReturnDate, "####/##/##")
+        If IsDate(Format(intReturnDate, "####/##/##")) Then Return Format(intReturnDate, "####/##/##")
 
         Return ""
     End Function
