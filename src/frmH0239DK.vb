@@ -2226,7 +2226,6 @@ Public Class frmH0239DK
     Private Sub subTotal_Mrs()
         Dim decDKIN合計 As Decimal = 0
         Dim dec数量 As Decimal = 0
-        Dim dec売上金額 As Decimal = 0
         Dim decUKIN合計 As Decimal = 0
         Dim intI As Integer
         Dim intpt As Integer
@@ -2239,7 +2238,7 @@ Public Class frmH0239DK
             With gudtMeisai(intpt)
                 If .intchkDelete = 0 Then       '削除チェック以外
                     dec数量 = dec数量 + .decKOSU
-                    dec売上金額 += CType(mrsMeisai(intI, "DKIN").Value, Decimal) * .decKOSU
+                    decDKIN合計 += CType(mrsMeisai(intI, "DKIN").Value, Decimal) * .decKOSU
                     decUKIN合計 += CType(mrsMeisai(intI, "UKIN").Value, Decimal) * .decKOSU
                 End If
             End With
@@ -2247,7 +2246,7 @@ Public Class frmH0239DK
 
         ' Thousands separators with at least one digit: 1234567 shows as 1,234,567, and 0 as 0.
         lblTkosu.Text = Format(dec数量, "##,###,###,##0")
-        lblTDkei.Text = Format(dec売上金額, "##,###,###,##0")
+        lblTDkei.Text = Format(decDKIN合計, "##,###,###,##0")
         lblTUkei.Text = Format(decUKIN合計, "##,###,###,##0")
     End Sub
 #End Region
